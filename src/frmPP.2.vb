@@ -1,0 +1,7 @@
+Partial Public Class frmPP
+
+    Inherits System.Windows.Forms.Form
+
+
+
+End Class

@@ -1,0 +1,23 @@
+Imports System.Text
+Module modINI
+
+    Private Declare Auto Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileString" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
+
+    ''' <summary>
+    ''' Returns the value of keyName in section appName, or an empty string when the key or file is
+    ''' missing. Values longer than the 300-character buffer come back cut short.
+    ''' </summary>
+    Public Function GetValueFromINI(ByVal appName As String, ByVal keyName As String, ByVal IniPathNFileName As String) As String
+        Dim lpReturnedString As StringBuilder
+        Dim q As String
+        Dim i As Integer
+        Dim localValue As String
+        q = IniPathNFileName
+        lpReturnedString = New StringBuilder(300)
+        Dim lpDefault As String
+        lpDefault = ""
+        i = GetPrivateProfileString(appName, keyName, lpDefault, lpReturnedString, lpReturnedString.Capacity, q)
+        localValue = lpReturnedString.ToString
+        Return localValue
+    End Function
+End Module
