@@ -60,6 +60,9 @@ Public Class frmMDI
         ' never raised.
         If args.Length < 3 Then End
 
+        ' The window fills the screen before the default file opens, so its editor fits it.
+        Bounds = Screen.PrimaryScreen.WorkingArea
+
         'Are the files still available ?
         currTSB = New ToolStripButton()
         ' Dir returns the file name only when the file exists. A missing default file opens
@@ -111,13 +114,13 @@ Public Class frmMDI
         ' Every MDI child is cast to frmPP by the loop variable.
         For Each ch As frmPP In Me.MdiChildren
             If TypeOf ch Is frmPP Then
-                If StrComp(CType(ch, frmPP).CurrDBFilePath(), ppPath, vbTextCompare) = 0 Then
-                    If StrComp(CType(ch, frmPP).CurrDBFileName(), ppName, vbTextCompare) = 0 Then
+                If StrComp(CType(ch, frmPP).CurrDBFilePath, ppPath, vbTextCompare) = 0 Then
+                    If StrComp(CType(ch, frmPP).CurrDBFileName, ppName, vbTextCompare) = 0 Then
                         Return CType(ch, frmPP)
                     Else
                         ' An untitled form has an empty file name, so it is matched by its caption
                         ' instead.
-                        If CType(ch, frmPP).CurrDBFileName() = "" Then
+                        If CType(ch, frmPP).CurrDBFileName = "" Then
                             If StrComp(CType(ch, frmPP).Text(), ppName, vbTextCompare) = 0 Then
                                 Return CType(ch, frmPP)
                             End If

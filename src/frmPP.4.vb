@@ -456,7 +456,7 @@ Partial Public Class frmPP
             GetCurrentValues()
             ' GetCurrentValues runs here on the UI thread so the worker reads the stored keys
             ' instead of the combos, which may only be touched from the thread that created them.
-            myThread = New System.Threading.Thread(AddressOf PopulateImportGrid)
+            myThread = New System.Threading.Thread(AddressOf PopulateImportGridInChildThread)
             myThread.Start()
         Else
             PopulateImportGridInMainThread()

@@ -1,23 +1,6 @@
 Partial Public Class frmPP
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents cmbNavamsa As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbHouse As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbPlanet As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbLagna As System.Windows.Forms.ComboBox
-    Friend WithEvents cmbRasi As System.Windows.Forms.ComboBox
-    Friend WithEvents dgImport As System.Windows.Forms.DataGridView
-
-    Private CurrTbName As enumPPTables
-    Private rasis() As ItemNData
-    Private plnames() As ItemNData
-    Private cp, ch, cr As Integer
-    Friend CurrDBFilePath As String
-    Friend CurrDBFileName As String
-    Private objDT As DataTierAccess
-    Private useThreadingForImport As Boolean
-    Private selfRowTo As Integer
-
 
 #Const enableThreading = True
     Private Sub PopulateImportGridFromCurrentDB(ByVal objDTthis As DataTierAccess)
@@ -326,7 +309,6 @@ Partial Public Class frmPP
     End Sub
 
 
-    Dim dtImport As DataTable
 
     Private Sub AppendImportGridFromOtherDBs()
         Dim objDTOtherDBs As DataTierAccess = Nothing

@@ -1,7 +1,6 @@
 Imports System.Text
 Module modINI
 
-    Private Declare Auto Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileString" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     ''' <summary>
     ''' Returns the value of keyName in section appName, or an empty string when the key or file is
