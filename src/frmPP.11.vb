@@ -381,7 +381,7 @@ Partial Public Class frmPP
                 picClient.SizeMode = PictureBoxSizeMode.Normal
             End If
             ' Image.FromFile keeps the file open for as long as the image lives.
-            picClient.Image = Image.FromFile(clFN & "\" & cltable & ext)
+            picClient.Image = Image.FromFile(clFN & Path.DirectorySeparatorChar & cltable & ext)
         End If
         If Not picClient.Image Is Nothing Then picClient.Image.Tag = cltable
 
@@ -403,7 +403,7 @@ Partial Public Class frmPP
         clientDirectories = Directory.GetDirectories(CurrDBFilePath)
         For Each directoryName In clientDirectories
             cltb = directoryName
-            splts = Split(cltb, "\")
+            splts = Split(cltb, Path.DirectorySeparatorChar)
             clName = splts(UBound(splts))
             cmbClients.Items.Add(New ItemNData(clName, cltb))
         Next
