@@ -549,7 +549,7 @@ zzOpenFile:
                 Exit For
             End If
         Next
-        ' Ends the application when exactly one MDI child remains.
+        ' Ends the application when the last MDI child closes.
         ExitIfLastPPForm()
     End Sub
 
@@ -601,6 +601,11 @@ zzOpenFile:
         ToolStripHighlightCurrent()
     End Sub
 
+
+    Private Sub frmMDI_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        ' Mono raises this, but not the Activated of the editor brought to the front.
+        If TypeOf ActiveMdiChild Is frmPP Then CType(ActiveMdiChild, frmPP).frmPP_Activated(sender, e)
+    End Sub
 
     Private Sub tsPPForms_Click(sender As Object, e As EventArgs) Handles tsPPForms.Click
 
@@ -732,7 +737,8 @@ zzOpenFile:
     End Sub
 
     Private Sub ExitIfLastPPForm()
-        If Me.MdiChildren.Length = 1 Then mnuFileExit.PerformClick()
+        ' Runs while an editor closes: .NET still counts it among the children, Mono no longer does.
+        If Me.MdiChildren.Length = If(Type.GetType("Mono.Runtime") Is Nothing, 1, 0) Then mnuFileExit.PerformClick()
     End Sub
 
 End Class

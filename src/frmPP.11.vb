@@ -188,6 +188,10 @@ Partial Public Class frmPP
         Dim dgvCount As Integer
         If Not hiddenBands Is Nothing Then
             If hiddenBands.Length > 1 Then
+                ' Mono will not hide the row at the binding's position, whatever the current cell:
+                ' the position moves to a client row first, and with none that one row stays shown.
+                On Error Resume Next
+                If boldBands.Length > 1 Then dg1.BindingContext(dg1.DataSource).Position = boldBands(1)
                 For cnt = 1 To hiddenBands.Length - 1
                     ' A DataGridView can refuse to hide the row that holds the current cell, so
                     ' the current cell is cleared before each row is hidden.

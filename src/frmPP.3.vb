@@ -1,7 +1,7 @@
 Partial Public Class frmPP
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmPP_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Friend Sub frmPP_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         If CurrDBFileName = "" Then
             frmMDI.ActivateToolButton(CurrDBFilePath, Text)
         Else
@@ -11,7 +11,11 @@ Partial Public Class frmPP
 
     Private Sub frmPP_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         RemoveEventHandlers()
+        ' Mono brings the next editor to the front before this runs, so this one is made current
+        ' for its own button to go, and the front one is made current after.
+        frmPP_Activated(sender, e)
         frmMDI.ToolStripDeleteCurrent()
+        If frmMDI.ActiveMdiChild IsNot Me AndAlso TypeOf frmMDI.ActiveMdiChild Is frmPP Then CType(frmMDI.ActiveMdiChild, frmPP).frmPP_Activated(sender, e)
     End Sub
 
     Private Sub frmPP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
