@@ -226,6 +226,7 @@ Public Class JobTests
                                  GetType(ToolStrip).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(run.Main.tsPPForms, New Object() {New MouseEventArgs(MouseButtons.Left, 1, button.X + 2, button.Y + 2, 0)})
                              Next
                              Assert.Same(run.Editor(), run.Main.ActiveMdiChild)
+                             Assert.Equal(Color.FromArgb(250, 150, 0), run.Main.tsPPForms.Items(0).BackColor)
                          End Sub)
     End Sub
 
