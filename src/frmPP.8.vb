@@ -1,7 +1,6 @@
 Partial Public Class frmPP
     Inherits System.Windows.Forms.Form
 
-
 #Const enableThreading = True
     Private Sub PopulateImportGridFromCurrentDB(ByVal objDTthis As DataTierAccess)
         Dim TempQuery As String = ""
@@ -307,7 +306,6 @@ Partial Public Class frmPP
         dt = Nothing
         Exit Sub
     End Sub
-
 
 
     Private Sub AppendImportGridFromOtherDBs()

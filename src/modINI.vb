@@ -1,7 +1,6 @@
 Imports System.Text
 Module modINI
 
-
     ''' <summary>
     ''' Returns the value of keyName in section appName, or an empty string when the key or file is
     ''' missing. Values longer than the 300-character buffer come back cut short.
