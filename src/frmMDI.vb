@@ -602,7 +602,7 @@ zzOpenFile:
     End Sub
 
 
-    Private Sub frmMDI_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+    Friend Sub frmMDI_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
         ' Mono raises this, but not the Activated of the editor brought to the front.
         If TypeOf ActiveMdiChild Is frmPP Then CType(ActiveMdiChild, frmPP).frmPP_Activated(sender, e)
     End Sub

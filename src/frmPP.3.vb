@@ -15,7 +15,7 @@ Partial Public Class frmPP
         ' for its own button to go, and the front one is made current after.
         frmPP_Activated(sender, e)
         frmMDI.ToolStripDeleteCurrent()
-        If frmMDI.ActiveMdiChild IsNot Me AndAlso TypeOf frmMDI.ActiveMdiChild Is frmPP Then CType(frmMDI.ActiveMdiChild, frmPP).frmPP_Activated(sender, e)
+        frmMDI.frmMDI_MdiChildActivate(sender, e)
     End Sub
 
     Private Sub frmPP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

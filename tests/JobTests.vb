@@ -55,7 +55,7 @@ Public Class JobTests
                              Assert.Equal("1:12 2:9 3:12 4:26 5:12 7:9 10:8 11:9 12:114", String.Join(" ", perTable))
                              Assert.Equal(1, run.Query("SELECT * FROM sqlite_master WHERE type='index' AND name='u1'", "second.mdb").Rows.Count)
                              Assert.True(run.Editor("second.mdb").Visible)
-                             Assert.Contains("second", run.Main.tsPPForms.Items.Cast(Of ToolStripItem)().Select(Function(b) b.Text))
+                             Assert.Contains("second", run.Buttons())
                          End Sub, False)
     End Sub
 
@@ -67,7 +67,7 @@ Public Class JobTests
                                  run.Main.mnuFileOpen.PerformClick()
                              End Using
                              Assert.True(run.Editor("other.mdb").Visible)
-                             Assert.Equal({"pp", "other"}, run.Main.tsPPForms.Items.Cast(Of ToolStripItem)().Select(Function(b) b.Text))
+                             Assert.Equal({"pp", "other"}, run.Buttons())
                          End Sub)
     End Sub
 
@@ -173,7 +173,7 @@ Public Class JobTests
                              End Using
                              Assert.True(editor.IsDisposed)
                              Assert.Equal(1, run.Count("tableID=1 AND house=3 AND definition='Closing words'"))
-                             Assert.Equal({"other"}, run.Main.tsPPForms.Items.Cast(Of ToolStripItem)().Select(Function(b) b.Text))
+                             Assert.Equal({"other"}, run.Buttons())
                          End Sub)
     End Sub
 
@@ -203,7 +203,7 @@ Public Class JobTests
                              End Using
                              Dim editor As frmPP = run.Editor()
                              editor.tbsRight.SelectedIndex = 1
-                             Assert.Equal({"-", "Asha"}, editor.cmbClients.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+                             Assert.Equal({"-", "Asha"}, ProgramRun.Texts(editor.cmbClients))
                              editor.cmbClients.SelectedIndex = 1
                              Assert.Equal(1, run.Count("tableID=1 AND house=3 AND rasi=5"))
                              Assert.Equal(1, run.Count("tableID=2 AND planet=4 AND house=7 AND rasi=9"))

@@ -61,6 +61,14 @@ Friend Class ProgramRun
         Return Main.MdiChildren.OfType(Of frmPP)().First(Function(f) String.Equals(f.CurrDBFileName, fileName, StringComparison.OrdinalIgnoreCase))
     End Function
 
+    Friend Function Buttons() As String()
+        Return Main.tsPPForms.Items.Cast(Of ToolStripItem)().Select(Function(b) b.Text).ToArray()
+    End Function
+
+    Friend Shared Function Texts(ByVal combo As ComboBox) As String()
+        Return combo.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToArray()
+    End Function
+
     Friend Function Query(ByVal sql As String, Optional ByVal fileName As String = "pp.mdb") As DataTable
         Return New DataTierAccess(Folder, fileName).GetDataTable(sql)
     End Function

@@ -6,10 +6,6 @@ Imports System.Reflection
 ''' </summary>
 Public Class RuleTests
 
-    Private Shared Function Texts(ByVal combo As ComboBox) As String()
-        Return combo.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToArray()
-    End Function
-
     <Fact>
     Public Sub LagnaOrNavamsaWithHouseGivesTheRasiAndRasiGivesTheHouseAcrossTwelve()
         ProgramRun.Start(Sub(run)
@@ -140,10 +136,10 @@ Public Class RuleTests
                              Dim editor As frmPP = run.Editor()
                              editor.optLKDasaPred.PerformClick()
                              editor.cmbDL1.SelectedIndex = 1
-                             Assert.Equal({"Any", "Ravi", "Chan", "Mang"}, Texts(editor.cmbDL2))
+                             Assert.Equal({"Any", "Ravi", "Chan", "Mang"}, ProgramRun.Texts(editor.cmbDL2))
                              editor.optPanchang.PerformClick()
                              editor.cmbPlanet.SelectedIndex = 1
-                             Dim tithis As String() = Texts(editor.cmbLagna)
+                             Dim tithis As String() = ProgramRun.Texts(editor.cmbLagna)
                              Assert.Equal(31, tithis.Length)
                              Assert.Equal({"Shukla-3", "Krishna-3"}, {tithis(3), tithis(18)})
                          End Sub)
