@@ -341,7 +341,7 @@ Public Class frmMDI
         ppForm.Show()
         ' The second call overwrites everything the first one set in currTSB.
         ToolStripSetCurrent(args(1), ppForm.Text)
-        ToolStripSetCurrent(args(1), ppForm.CurrDBFileName.Split(".")(0))
+        ToolStripSetCurrent(args(1), ppForm.CurrDBFileName)
         ToolStripResetAll()
         If Not ToolStripFindCurrent() Then
             ToolStripAddCurrent()
@@ -418,9 +418,9 @@ zzOpenFile:
 
             If .FileName <> "" Then
                 ' The folder is the full path up to the selected name, without a trailing
-                ' backslash. "c:\data\pp\pp.mdb" gives "c:\data\pp".
+                ' separator. "c:\data\pp\pp.mdb" gives "c:\data\pp".
                 ppFilePath = Trim(Strings.Left(.FileName, InStr(.FileName, .SafeFileName) - 1))
-                If Strings.Right(ppFilePath, 1) = "\" Then
+                If Strings.Right(ppFilePath, 1) = IO.Path.DirectorySeparatorChar Then
                     ppFilePath = Strings.Left(ppFilePath, Len(ppFilePath) - 1)
                 End If
 

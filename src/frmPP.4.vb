@@ -695,9 +695,10 @@ Partial Public Class frmPP
                 If bOK Then
 
                     ' The grid row is removed only when it is the record just deleted. Otherwise
-                    ' the grid keeps its rows.
+                    ' the grid keeps its rows. Removed through its bound item, since Mono's
+                    ' Rows.RemoveAt leaves the row in the bound table.
                     If CInt(dg1.Rows(dg1.CurrentRow.Index).Cells(0).Value) = Val(lblID.Text) Then
-                        dg1.Rows.RemoveAt(dg1.CurrentRow.Index)
+                        CType(dg1.CurrentRow.DataBoundItem, DataRowView).Delete()
                     End If
 
                     EnableDisableSave(False)

@@ -56,6 +56,10 @@ Public Class JobTests
                              Assert.Equal(1, run.Query("SELECT * FROM sqlite_master WHERE type='index' AND name='u1'", "second.mdb").Rows.Count)
                              Assert.True(run.Editor("second.mdb").Visible)
                              Assert.Contains("second", run.Buttons())
+                             Using New Dialogs("copy|OK", "No")
+                                 run.Main.mnuFileSaveAs.PerformClick()
+                             End Using
+                             Assert.True(File.Exists(Path.Combine(run.Folder, "copy.mdb")))
                          End Sub, False)
     End Sub
 
@@ -67,6 +71,11 @@ Public Class JobTests
                                  run.Main.mnuFileOpen.PerformClick()
                              End Using
                              Assert.True(run.Editor("other.mdb").Visible)
+                             Assert.Equal({"pp", "other"}, run.Buttons())
+                             Using New Dialogs(Path.Combine(run.Folder, "pp.mdb") & "|Open")
+                                 run.Main.mnuFileOpen.PerformClick()
+                             End Using
+                             Assert.Equal(2, run.Main.MdiChildren.Length)
                              Assert.Equal({"pp", "other"}, run.Buttons())
                          End Sub)
     End Sub
@@ -151,6 +160,7 @@ Public Class JobTests
                              End Using
                              Assert.Equal(0, run.Count("tableID=1 AND house=3"))
                              Assert.Equal(11, editor.dg1.Rows.Count)
+                             Assert.Empty(CType(editor.dg1.DataSource, DataTable).Select("house='3'"))
                              Assert.Equal("Third", Clipboard.GetText())
                              Assert.Equal("", editor.txtDefinition.Text)
                          End Sub)
