@@ -607,6 +607,11 @@ zzOpenFile:
         If TypeOf ActiveMdiChild Is frmPP Then CType(ActiveMdiChild, frmPP).frmPP_Activated(sender, e)
     End Sub
 
+    Private Sub mnuWindow_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles mnuWindow.DropDownItemClicked
+        ' Mono's Window list only brings the chosen editor forward, after this event; queued, the call marks it current.
+        BeginInvoke(New MethodInvoker(Sub() frmMDI_MdiChildActivate(sender, e)))
+    End Sub
+
     Private Sub tsPPForms_Click(sender As Object, e As EventArgs) Handles tsPPForms.Click
 
     End Sub

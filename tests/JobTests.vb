@@ -237,6 +237,13 @@ Public Class JobTests
                              Next
                              Assert.Same(run.Editor(), run.Main.ActiveMdiChild)
                              Assert.Equal(Color.FromArgb(250, 150, 0), run.Main.tsPPForms.Items(0).BackColor)
+                             ' The Window menu's list of open files does the same.
+                             Dim entry = run.Main.mnuWindow.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text.EndsWith(" " & run.Editor("other.mdb").Text))
+                             entry.PerformClick()
+                             Application.DoEvents()
+                             Assert.Same(run.Editor("other.mdb"), run.Main.ActiveMdiChild)
+                             Assert.Equal(Color.FromArgb(250, 150, 0), run.Main.tsPPForms.Items(1).BackColor)
+                             Assert.NotEqual(Color.FromArgb(250, 150, 0), run.Main.tsPPForms.Items(0).BackColor)
                          End Sub)
     End Sub
 
