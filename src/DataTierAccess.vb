@@ -179,9 +179,9 @@ Public Class DataTierAccess
         Next c
 
         keyVal = RemoveCommas(keyVal, " AND ")
-        Dim dtAE As System.Data.DataTable = GetDataTable("SELECT count(id) FROM AllinOne WHERE " & keyVal, DontTouchConnection)
+        Dim dtAE As System.Data.DataTable = If(AvoidDuplicates, GetDataTable("SELECT count(id) FROM AllinOne WHERE " & keyVal, DontTouchConnection), Nothing)
 
-        ' If the count query fails, the insert still goes ahead.
+        ' Without AvoidDuplicates, or if the count query fails, the insert still goes ahead.
         If dtAE Is Nothing Then
             'Do nothing and continue
         Else
@@ -259,6 +259,7 @@ Public Class DataTierAccess
         MsgBox("The database got created (" & pathAndDBName & ").")
         newCreatedDB = True
         cat = Nothing
+        Create_New_2020_Databases = newCreatedDB
         Exit Function
 mErr:
         ' On this error the file at the path is deleted and Resume retries Create, so an existing
@@ -368,7 +369,7 @@ mErr:
         'This will add field LordOfHouse to tables.
         Dim sqlString As String
 
-        Dim ds As System.Data.DataTable = GetDataTable("AllinOne")
+        Dim ds As System.Data.DataTable = GetDataTable("SELECT * FROM AllinOne")
 
         If ds.Columns.IndexOf("LordOfHouse") = -1 Then
 
@@ -381,7 +382,7 @@ mErr:
                 If ExecuteCommand(sqlString) Then
                     sqlString = "CREATE UNIQUE INDEX [u1] ON [AllinOne] ( [planet], [lagna], [LordOfHouse], [navamsa], [house], [rasi], [tableID] );"
                     If ExecuteCommand(sqlString) Then
-                        sqlString = "INSERT INTO AllinOne SELECT * FROM OldAllinOne;"
+                        sqlString = "INSERT INTO AllinOne (planet, lagna, navamsa, house, rasi, definition, id, tableID) SELECT planet, lagna, navamsa, house, rasi, definition, id, tableID FROM OldAllinOne;"
                         If ExecuteCommand(sqlString) Then
                             sqlString = "DROP TABLE OldAllinOne;"
                             ExecuteCommand(sqlString)

@@ -68,9 +68,9 @@ Public Class frmMDI
         ' Dir returns the file name only when the file exists. A missing default file opens
         ' nothing and leaves the toolbar empty.
         If LCase(Dir(args(1) & "\" & args(2))) = LCase(args(2)) Then
-            ' Handlers are added here only when no show-mode argument follows. Otherwise
+            ' Handlers are added here only when no show mode above 0 follows. Otherwise
             ' OpenfrmPPForDefaultDB adds them, so they are attached once.
-            OpenExistingPPForm(args(1), args(2), args.Length <= 3)
+            OpenExistingPPForm(args(1), args(2), args.Length <= 3 OrElse CInt(Val(Trim(Split(args(args.Length - 1), "*")(0)))) <= 0)
             If args.Length > 3 Then        'open directly the frmPP for the DefaultDB
                 ' The last argument is taken as the "mode*extra" string.
                 ppName = args(args.Length - 1).Trim
@@ -339,9 +339,10 @@ Public Class frmMDI
         ppForm.Text = "Untitled - " & i + 1
 
         ppForm.Show()
-        ' The second call overwrites everything the first one set in currTSB.
+        ' The second call overwrites everything the first one set in currTSB; a form left
+        ' untitled keeps its caption as its key, as frmPP_Activated reads it.
         ToolStripSetCurrent(args(1), ppForm.Text)
-        ToolStripSetCurrent(args(1), ppForm.CurrDBFileName)
+        ToolStripSetCurrent(args(1), If(ppForm.CurrDBFileName = "", ppForm.Text, ppForm.CurrDBFileName))
         ToolStripResetAll()
         If Not ToolStripFindCurrent() Then
             ToolStripAddCurrent()

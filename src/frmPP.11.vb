@@ -34,6 +34,8 @@ Partial Public Class frmPP
         ' Starts at 1, so element 0 of cltbdata is never read. Each element is a comma-separated
         ' list whose field order depends on tbID.
         For I As Integer = 1 To cltbdata.Length - 1
+            ' A blank client key leaves its slot Nothing, and there is nothing to add for it.
+            If cltbdata(I) Is Nothing Then Continue For
             With cltbdata(I)
                 Select Case tbID
                     ' House rows are "house,rasi". Val turns a non-numeric field into 0.
@@ -376,6 +378,7 @@ Partial Public Class frmPP
         End If
         cltable = instantJPGs(atI)
 
+        If cmbClients.SelectedItem Is Nothing Then Exit Sub
         clFN = cmbClients.SelectedItem.itemdata
         ' Dir returns "" when the file is missing, and then the current image is kept.
         If Dir(clFN & "\" & cltable & ext) <> "" Then

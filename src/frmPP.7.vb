@@ -4,14 +4,13 @@ Partial Public Class frmPP
     Private Function SaveBlankRecordsInNewMDB() As Boolean
 
         ' Errors do not stop the method, so a failing INSERT is skipped and the rest still run.
-        ' The result is False only when Err still holds an error at the end.
+        ' The result is False when no database is open or Err still holds an error at the end.
         On Error Resume Next
 
         'Planets
         If objDT Is Nothing Then
-            ' No DB means nothing is inserted, yet the result only reflects Err, so this path
-            ' reports success.
-            Return Err.Number = 0
+            ' No DB means nothing is inserted, so this path reports failure.
+            Return False
         End If
 
         Dim strQuery As String

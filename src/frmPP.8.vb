@@ -429,7 +429,10 @@ Partial Public Class frmPP
         If WhereClause2 <> "" Then
             TempQuery = "SELECT * FROM [AllInOne] WHERE definition<>''"
             TempQuery = TempQuery & " AND " & DT2Name
-            TempQuery = TempQuery & " AND " & WhereClause2
+            ' "(  )", with planet, house and rasi all 0, lists every row of those tables.
+            If WhereClause2 <> "(  )" Then
+                TempQuery = TempQuery & " AND " & WhereClause2
+            End If
             dt = objDTthis.GetDataTable(TempQuery, False)
             If Not dt Is Nothing Then
                 ' Rows from each database are added to the one shared dtImport. The first merge

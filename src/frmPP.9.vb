@@ -172,6 +172,8 @@ Partial Public Class frmPP
                         ' Check whether this row's values match with client data. if so, mark it
                         ' also if not, mark it 
                         For colNum = 1 To UBound(tbCLData)
+                            ' A blank client key leaves its slot Nothing, and it matches no row.
+                            If tbCLData(colNum) Is Nothing Then Continue For
                             ' Despite its name, this starts True and stays True only if every
                             ' compared field matches. True means the row matches this client line,
                             ' and the search stops at the first such line.

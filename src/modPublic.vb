@@ -50,7 +50,7 @@ L1:
         GoTo L0
     End Function
 
-    Function SelectComboItemIfFound(ByVal myCmb As ComboBox, ByVal findStr As VariantType, _
+    Function SelectComboItemIfFound(ByVal myCmb As ComboBox, ByVal findStr As Object, _
        Optional ByVal FindByItemData As Boolean = False)
         Dim refInt As Integer
         ' The flag is inverted because FindListItem asks whether to match by name.
@@ -71,7 +71,7 @@ L1:
     ''' Returns the index of the first match, or -1 when nothing matches or the list is empty. Name
     ''' matches ignore case.
     ''' </summary>
-    Function FindListItem(ByVal myobj As Object, ByVal itemName As VariantType, ByVal findByName As Boolean, Optional ByVal AsAPartOfName As Boolean = False) As Integer
+    Function FindListItem(ByVal myobj As Object, ByVal itemName As Object, ByVal findByName As Boolean, Optional ByVal AsAPartOfName As Boolean = False) As Integer
         Dim icount As Integer
         Dim i As Integer
 

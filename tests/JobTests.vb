@@ -207,15 +207,17 @@ Public Class JobTests
         ProgramRun.Start(Sub(run)
                              Dim client As String = Path.Combine(run.Folder, "Asha")
                              Directory.CreateDirectory(client)
-                             File.WriteAllText(Path.Combine(client, "ppdata.ini"), "[tb1]" & vbLf & "L1=3,5" & vbLf & "L2=EOF" & vbLf & "[tb2]" & vbLf & "L1=4,7,9" & vbLf & "L2=EOF" & vbLf)
+                             File.WriteAllText(Path.Combine(client, "ppdata.ini"), "[tb1]" & vbLf & "L1=" & vbLf & "L2=3,5" & vbLf & "L3=EOF" & vbLf & "[tb2]" & vbLf & "L1=4,7,9" & vbLf & "L2=EOF" & vbLf)
                              Using chart As New Bitmap(20, 20)
                                  chart.Save(Path.Combine(client, "spasht.jpg"), Imaging.ImageFormat.Jpeg)
                              End Using
                              Dim editor As frmPP = run.Editor()
                              editor.tbsRight.SelectedIndex = 1
                              Assert.Equal({"-", "Asha"}, ProgramRun.Texts(editor.cmbClients))
+                             editor.chkStretch.Checked = True
                              editor.cmbClients.SelectedIndex = 1
                              Assert.Equal(1, run.Count("tableID=1 AND house=3 AND rasi=5"))
+                             Assert.Equal(0, run.Count("tableID=1 AND house=0"))
                              Assert.Equal(1, run.Count("tableID=2 AND planet=4 AND house=7 AND rasi=9"))
                              Assert.NotNull(editor.picClient.Image)
                              editor.chkClientOnly.Checked = True

@@ -77,6 +77,8 @@ Public Class RuleTests
                                  Assert.True({0, 1, 2, 4}.All(Function(i) asked.Texts(i).StartsWith("Provide a new database name")), command.Text)
                              Next
                              Assert.Equal({"pp.mdb"}, Directory.GetFiles(run.Folder).Select(Function(f) Path.GetFileName(f)))
+                             ' The untitled editor that New closed took its own button with it.
+                             Assert.Equal({"pp"}, run.Buttons())
                          End Sub)
     End Sub
 
@@ -114,6 +116,9 @@ Public Class RuleTests
                              Assert.Equal(4, FindListItem(editor.cmbLagna, 5, False))
                              Assert.Equal(4, SelectComboItemIfFound(editor.cmbLagna, 5, True))
                              Assert.Equal("Simha", editor.cmbLagna.Text)
+                             editor.cmbLagna.SelectedIndex = 0
+                             Assert.Equal(4, SelectComboItemIfFound(editor.cmbLagna, "Simha"))
+                             Assert.Equal(4, FindListItem(editor.cmbLagna, "simha", True))
                          End Sub)
     End Sub
 
