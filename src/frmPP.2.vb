@@ -1,7 +1,0 @@
-Partial Public Class frmPP
-
-    Inherits System.Windows.Forms.Form
-
-
-
-End Class
