@@ -39,7 +39,7 @@ Partial Public Class frmPP
             With cltbdata(I)
                 Select Case tbID
                     ' House rows are "house,rasi". Val turns a non-numeric field into 0.
-                    Case enumPPTables.House : H = Val(Split(cltbdata(I), ",")(0)) : R = Val(Split(cltbdata(I), ",")(1))
+                    Case enumPPTables.HousePredictions : H = Val(Split(cltbdata(I), ",")(0)) : R = Val(Split(cltbdata(I), ",")(1))
                         SQL = "SELECT Count(id) FROM " & Me.SelectedTBName & " WHERE tableID=" & Val(tbID) & " AND house=" & H & " AND rasi=" & R
                         readDt = objDT.GetDataTable(SQL, True)
                         ' Reset for every row, so a Nothing result from GetDataTable inserts
@@ -60,8 +60,8 @@ Partial Public Class frmPP
                             End If
                         End If
                         readDt = Nothing
-                    ' Planets rows are "planet,house,rasi".
-                    Case enumPPTables.Planets : PL = Val(Split(cltbdata(I), ",")(0)) : H = Val(Split(cltbdata(I), ",")(1))
+                    ' Planet rows are "planet,house,rasi".
+                    Case enumPPTables.PlanetPredictions : PL = Val(Split(cltbdata(I), ",")(0)) : H = Val(Split(cltbdata(I), ",")(1))
                         R = Val(Split(cltbdata(I), ",")(2))
                         SQL = "SELECT Count(id) FROM " & Me.SelectedTBName & " WHERE tableID=" & Val(tbID) & " AND planet=" & _
                                 PL & " AND house=" & H & " AND rasi=" & R
@@ -79,7 +79,7 @@ Partial Public Class frmPP
                         End If
                         readDt = Nothing
                     ' Lagna rows are "lagna,planet,house,rasi".
-                    Case enumPPTables.Lagna : lh = Val(Split(cltbdata(I), ",")(0)) : PL = Val(Split(cltbdata(I), ",")(1))
+                    Case enumPPTables.LagnaPredictions : lh = Val(Split(cltbdata(I), ",")(0)) : PL = Val(Split(cltbdata(I), ",")(1))
                         H = Val(Split(cltbdata(I), ",")(2)) : R = Val(Split(cltbdata(I), ",")(3))
                         SQL = "SELECT Count(id) FROM " & Me.SelectedTBName & " WHERE tableID=" & Val(tbID) & " AND lagna=" & _
                             lh & " AND planet=" & PL & " AND house=" & H & " AND rasi=" & R
@@ -97,8 +97,8 @@ Partial Public Class frmPP
                             End If
                         End If
                         readDt = Nothing
-                    ' LordOfTheHouse rows are "lordofhouse,planet,house,rasi".
-                    Case enumPPTables.LordOfTheHouse : nL = Val(Split(cltbdata(I), ",")(0)) : PL = Val(Split(cltbdata(I), ",")(1))
+                    ' Lagnesha rows are "lordofhouse,planet,house,rasi".
+                    Case enumPPTables.LagneshaPredictions : nL = Val(Split(cltbdata(I), ",")(0)) : PL = Val(Split(cltbdata(I), ",")(1))
                         H = Val(Split(cltbdata(I), ",")(2)) : R = Val(Split(cltbdata(I), ",")(3))
                         SQL = "SELECT Count(id) FROM " & Me.SelectedTBName & " WHERE tableID=" & Val(tbID) & " AND lordofhouse=" & _
                             nL & " AND planet=" & PL & " AND house=" & H & " AND rasi=" & R
@@ -117,7 +117,7 @@ Partial Public Class frmPP
                         End If
                         readDt = Nothing
                     ' Navamsa rows are "navamsa,planet,house,rasi".
-                    Case enumPPTables.Navamsa : nN = Val(Split(cltbdata(I), ",")(0)) : PL = Val(Split(cltbdata(I), ",")(1))
+                    Case enumPPTables.NavamsaPredictions : nN = Val(Split(cltbdata(I), ",")(0)) : PL = Val(Split(cltbdata(I), ",")(1))
                         H = Val(Split(cltbdata(I), ",")(2)) : R = Val(Split(cltbdata(I), ",")(3))
                         SQL = "SELECT Count(id) FROM " & Me.SelectedTBName & " WHERE tableID=" & Val(tbID) & " AND navamsa=" & _
                             nN & " AND planet=" & PL & " AND house=" & H & " AND rasi=" & R
@@ -135,9 +135,9 @@ Partial Public Class frmPP
                             End If
                         End If
                         readDt = Nothing
-                    ' CheshtaPHL rows are "planet,lagna", and house and rasi are inserted as 0.
+                    ' Panchang rows are "planet,lagna", and house and rasi are inserted as 0.
                     ' Only planet and lagna take part in the duplicate check.
-                    Case enumPPTables.CheshtaPHL : PL = Val(Split(cltbdata(I), ",")(0)) : hl = Val(Split(cltbdata(I), ",")(1))
+                    Case enumPPTables.PanchangPredictions : PL = Val(Split(cltbdata(I), ",")(0)) : hl = Val(Split(cltbdata(I), ",")(1))
                         SQL = "SELECT Count(id) FROM " & Me.SelectedTBName & " WHERE tableID=" & Val(tbID) & " AND planet=" & PL & " AND lagna=" & _
                             hl
                         readDt = objDT.GetDataTable(SQL, True)
@@ -263,7 +263,7 @@ Partial Public Class frmPP
     End Sub
 
     ''' <summary>
-    ''' Picks the chart image matching the current table: Navamsa shows navam, CheshtaPHL shows
+    ''' Picks the chart image matching the current table: Navamsa shows navam, Panchang shows
     ''' spasht, table value 7 shows vim, and anything else shows lagna. Nothing changes until a
     ''' client is selected and an image is already shown.
     ''' </summary>
@@ -275,8 +275,8 @@ Partial Public Class frmPP
         If picClient.Image Is Nothing Then Exit Sub
         cltable = "lagna"
         Select Case Me.CurrTbName
-            Case enumPPTables.Navamsa : cltable = "navam"
-            Case enumPPTables.CheshtaPHL : cltable = "spasht"
+            Case enumPPTables.NavamsaPredictions : cltable = "navam"
+            Case enumPPTables.PanchangPredictions : cltable = "spasht"
             Case CType(7, enumPPTables) : cltable = "vim"
             Case Else : cltable = "lagna"
         End Select

@@ -63,16 +63,16 @@ Partial Public Class frmPP
         End If
 
         Select Case CurrTbName
-            Case enumPPTables.tbRasi, enumPPTables.tbRasiPlanet
+            Case enumPPTables.HousePredictions, enumPPTables.PlanetPredictions
                 DT2Name = "tableID=" & CurrTbName
                 ' House is always part of the filter, and rasi is added only when chosen. For
                 ' example, ch2=0 and crs=5 gives "( house=0 OR rasi=5 )", ch2=4 and crs=5 gives "(
                 ' house=4 AND rasi=5 )", and ch2=4 and crs=0 gives "( house=4 )".
                 WhereClause2 = "( house=" & ch2 & IIf(crs > 0, IIf(ch2 = 0, " OR rasi=" & crs, " AND rasi=" & crs), "") & " )"
-            Case enumPPTables.tbPlanet, enumPPTables.tbRasiLagna
+            Case enumPPTables.NavamsaPredictions, enumPPTables.LagnaPredictions
                 DT2Name = "tableID=" & CurrTbName
                 WhereClause2 = "( lagna=" & clg & " AND planet=" & cpt & " AND house=" & ch2 & " AND rasi=" & crs & ")"
-            Case enumPPTables.tbPlanetHouse
+            Case enumPPTables.LagneshaPredictions
                 DT2Name = "tableID=" & CurrTbName
                 ' recCount is how many of planet, house and rasi are nonzero (0 to 3). It picks an
                 ' OR clause for one value, AND for all three, and an AND pair for two.
@@ -101,11 +101,11 @@ Partial Public Class frmPP
                     End If
                     WhereClause2 = "( " & WhereClause2 & " )"
                 End If
-            Case enumPPTables.tbBlank
+            Case enumPPTables.None
                 ' Only planet itemdata 1 produces a filter here. For any other planet,
                 ' WhereClause2 stays empty, no query runs and the grid is left unchanged.
                 If cpt = 1 Then
-                    DT2Name = "tableID=" & enumPPTables.tbRasiPlanet
+                    DT2Name = "tableID=" & enumPPTables.PlanetPredictions
                     ' The rasi column is compared with the lagna value, not with crs.
                     WhereClause2 = "( planet=3 AND house=0 AND rasi=" & clg & " )"
                 End If
@@ -237,14 +237,14 @@ Partial Public Class frmPP
 
         Select Case CurrTbName
 
-            Case enumPPTables.tbRasiPlanet
-                ' From tbRasiPlanet, the earlier table searched is tbRasi, filtered on both house
-                ' and rasi with AND.
-                DT2Name = "tableID=" & enumPPTables.tbRasi
+            Case enumPPTables.PlanetPredictions
+                ' From the planet table, the earlier table searched is the house one, filtered on
+                ' both house and rasi with AND.
+                DT2Name = "tableID=" & enumPPTables.HousePredictions
                 WhereClause2 = "( house=" & ch & " AND rasi=" & crs & " )"
 
-            Case enumPPTables.tbPlanet, enumPPTables.tbPlanetHouse, enumPPTables.tbRasiLagna
-                DT2Name = "tableID=" & enumPPTables.tbRasiPlanet
+            Case enumPPTables.NavamsaPredictions, enumPPTables.LagneshaPredictions, enumPPTables.LagnaPredictions
+                DT2Name = "tableID=" & enumPPTables.PlanetPredictions
                 ' Forcing clg to 0 limits the previous-table lookup to rows stored without a
                 ' lagna.
                 clg = 0
@@ -392,10 +392,10 @@ Partial Public Class frmPP
         End If
 
         Select Case CurrTbName
-            Case enumPPTables.tbRasiPlanet
-                DT2Name = "tableID=" & enumPPTables.tbRasi
+            Case enumPPTables.PlanetPredictions
+                DT2Name = "tableID=" & enumPPTables.HousePredictions
                 WhereClause2 = "( house=" & ch2 & IIf(crs > 0, IIf(ch2 = 0, " OR rasi=" & crs, " AND rasi=" & crs), "") & " )"
-            Case enumPPTables.tbPlanet, enumPPTables.tbPlanetHouse
+            Case enumPPTables.NavamsaPredictions, enumPPTables.LagneshaPredictions
                 ' "tableID<" selects rows from every table numbered below the current one, not one
                 ' fixed table.
                 DT2Name = "tableID<" & CurrTbName
@@ -422,8 +422,8 @@ Partial Public Class frmPP
                     End If
                     WhereClause2 = "( " & WhereClause2 & " )"
                 End If
-            Case enumPPTables.tbBlank
-                DT2Name = "tableID=" & enumPPTables.tbRasiPlanet
+            Case enumPPTables.None
+                DT2Name = "tableID=" & enumPPTables.PlanetPredictions
                 WhereClause2 = "( planet=3 AND house=0 AND rasi=" & crs & " )"
         End Select
         If WhereClause2 <> "" Then

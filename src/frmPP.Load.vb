@@ -98,25 +98,25 @@ Partial Public Class frmPP
                 ' are ignored.
                 Case enumPPTables.None, Nothing
                     ''
-                Case enumPPTables.House
+                Case enumPPTables.HousePredictions
                     ' The house parameter is 1-based and the combo index 0-based, so "5" selects
                     ' index 4. A value outside the list throws.
                     cmbHouse.SelectedIndex = CInt(ars(0)) - 1
                     cmbRasi.SelectedIndex = 0
-                Case enumPPTables.Planet
+                Case enumPPTables.PlanetPredictions
                     SelectComboItemIfFound(cmbPlanet, CInt(ars(0)), True)
                     cmbHouse.SelectedIndex = 0
                     cmbRasi.SelectedIndex = 0
-                Case enumPPTables.Lagna
+                Case enumPPTables.LagnaPredictions
                     SelectComboItemIfFound(cmbLagna, CInt(ars(0)), True)
                     cmbPlanet.SelectedIndex = 0
                     cmbHouse.SelectedIndex = 0 : cmbRasi.SelectedIndex = 0
                     FetchRowData2()
-                Case enumPPTables.Lagnesh
+                Case enumPPTables.LagneshaPredictions
                     SelectComboItemIfFound(cmbLordOf, CInt(ars(0)), True)
                     cmbPlanet.SelectedIndex = 0
                     cmbHouse.SelectedIndex = 0 : cmbRasi.SelectedIndex = 0
-                Case enumPPTables.Navamsa
+                Case enumPPTables.NavamsaPredictions
                     SelectComboItemIfFound(cmbNavamsa, CInt(ars(0)), True)
                     ' Navamsa takes up to three parameters: navamsa, planet, house. Each one left
                     ' out resets its combo to index 0. For example, "3,5" sets navamsa 3 and
@@ -133,17 +133,17 @@ Partial Public Class frmPP
                         cmbHouse.SelectedIndex = 0 : cmbRasi.SelectedIndex = 0
                     End If
                     FetchRowData2()
-                Case enumPPTables.VimDasa
+                Case enumPPTables.VimDasaPredictions
                     SelectComboItemIfFound(cmbDL1, CInt(ars(0)), True)
                     cmbLordOf.SelectedIndex = 0
                     cmbDL2.SelectedIndex = 0
                     cmbNavamsa.SelectedIndex = 0
-                Case enumPPTables.YoginiDasa,
-                     enumPPTables.LKDasa
+                Case enumPPTables.YoginiDasaPredictions,
+                     enumPPTables.LKDasaPredictions
                     SelectComboItemIfFound(cmbDL1, CInt(ars(0)), True)
                     cmbDL2.SelectedIndex = 0
                     cmbDL3.SelectedIndex = 0
-                Case enumPPTables.PanchangMuhurta
+                Case enumPPTables.PanchangPredictions
                     SelectComboItemIfFound(cmbPlanet, CInt(ars(0)), True)
                     PopulatePanchangParamValues()
             End Select
@@ -156,25 +156,25 @@ Partial Public Class frmPP
             ' switches the table.
             Case enumPPTables.None, Nothing
                 ''
-            Case enumPPTables.House
+            Case enumPPTables.HousePredictions
                 optHousePred.PerformClick()
-            Case enumPPTables.Planet
+            Case enumPPTables.PlanetPredictions
                 optPlanetPred.PerformClick()
-            Case enumPPTables.Lagna
+            Case enumPPTables.LagnaPredictions
                 optLagnaPred.PerformClick()
-            Case enumPPTables.Lagnesh
+            Case enumPPTables.LagneshaPredictions
                 optLagneshPred.PerformClick()
-            Case enumPPTables.Navamsa
+            Case enumPPTables.NavamsaPredictions
                 optNavamsaPred.PerformClick()
-            Case enumPPTables.Aspect
+            Case enumPPTables.AspectsNAssociations
                 optAspectsPred.PerformClick()
-            Case enumPPTables.VimDasa
+            Case enumPPTables.VimDasaPredictions
                 optVimDasaPred.PerformClick()
-            Case enumPPTables.YoginiDasa
+            Case enumPPTables.YoginiDasaPredictions
                 optYoginiDasaPred.PerformClick()
-            Case enumPPTables.LKDasa
+            Case enumPPTables.LKDasaPredictions
                 optLKDasaPred.PerformClick()
-            Case enumPPTables.PanchangMuhurta
+            Case enumPPTables.PanchangPredictions
                 optPanchang.PerformClick()
         End Select
     End Sub

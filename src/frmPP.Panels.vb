@@ -292,8 +292,7 @@ Partial Public Class frmPP
 
     ''' <summary>
     ''' On Error Resume Next lets a failing insert be skipped while the loop carries on. Row counts
-    ''' are 144 for CurrentRasi, 1296 each for PlanetSignSaturn and SignSpecificPlanet, and 81 for
-    ''' BadDays.
+    ''' are 144 for House, 1296 each for Planet and Lagna, and 81 for Vim. Dasa.
     ''' </summary>
     Private Sub AddMissingBlankRecordsInDB(ByVal tbID As enumPPTables)
         On Error Resume Next
@@ -308,7 +307,7 @@ Partial Public Class frmPP
         Me.objDT.OpenConnection()
 
         Select Case tbID
-            Case enumPPTables.CurrentRasi
+            Case enumPPTables.HousePredictions
                 For i = 1 To 12
                     Me.lblMissingRecords.Text = "House=" + CStr(i)
                     ' DoEvents repaints the label and lets UI events set
@@ -321,7 +320,7 @@ Partial Public Class frmPP
                         If StopInsertingMissingRecords Then GoTo EndFun
                     Next
                 Next
-            Case enumPPTables.PlanetSignSaturn  ' planet
+            Case enumPPTables.PlanetPredictions  ' planet
                 For k = 2 To 10
                     For i = 1 To 12
                         Me.lblMissingRecords.Text = "Planet=" + CStr(k) + " , House=" + CStr(i)
@@ -333,7 +332,7 @@ Partial Public Class frmPP
                         Next
                     Next
                 Next
-            Case enumPPTables.SignSpecificPlanet ' lagna rasi planet house
+            Case enumPPTables.LagnaPredictions ' lagna rasi planet house
                 For i = 1 To 12
                     For k = 2 To 10
                         For j = 1 To 12
@@ -349,7 +348,7 @@ Partial Public Class frmPP
                         Next
                     Next
                 Next
-            Case enumPPTables.BadDays
+            Case enumPPTables.VimDasaPredictions
                 k = 0 : n = 0 : j = 0 : l = 0
                 For m = 2 To 10
                     For i = 2 To 10
@@ -363,7 +362,7 @@ Partial Public Class frmPP
             ' Here planet holds a group number from 1 to 6, one per array. These loops start at 1,
             ' so element 0 of each array is never inserted, and they do not check
             ' StopInsertingMissingRecords.
-            Case enumPPTables.Wednesday
+            Case enumPPTables.PanchangPredictions
                 n = 0 : j = 0 : l = 0 : k = 0
                 m = 1
                 For i = 1 To UBound(rasis)

@@ -403,14 +403,14 @@ Partial Public Class frmPP
                 GetValues(ri, val1, val2)
                 modPublic.SelectComboItemIfFound(cmbHouse, val1, True)
                 modPublic.SelectComboItemIfFound(cmbRasi, val2, True)
-            Case enumPPTables.PlanetHousePredictions 'planethouse
+            Case enumPPTables.PlanetPredictions 'planethouse
                 GetValues(ri, val1, val2, val3)
                 modPublic.SelectComboItemIfFound(cmbPlanet, val1, True)
                 modPublic.SelectComboItemIfFound(cmbHouse, val2, True)
                 modPublic.SelectComboItemIfFound(cmbRasi, val3, True)
-            Case enumPPTables.LagnaPredictions, enumPPTables.HouseLordPredictions, enumPPTables.NavamsaPredictions 'planet house lagna
+            Case enumPPTables.LagnaPredictions, enumPPTables.LagneshaPredictions, enumPPTables.NavamsaPredictions 'planet house lagna
                 GetValues(ri, val1, val2, val3, val4)
-                If CurrTbName = enumPPTables.HouseLordPredictions Then
+                If CurrTbName = enumPPTables.LagneshaPredictions Then
                     modPublic.SelectComboItemIfFound(cmbLordOf, val1, True)
 
                 ElseIf CurrTbName = enumPPTables.NavamsaPredictions Then
@@ -423,7 +423,7 @@ Partial Public Class frmPP
                 modPublic.SelectComboItemIfFound(cmbHouse, val3, True)
                 modPublic.SelectComboItemIfFound(cmbRasi, val4, True)
             ' For this type, cmbLordOf and cmbNavamsa hold the two "in House" values.
-            Case enumPPTables.DashaLagnaPredictions
+            Case enumPPTables.VimDasaPredictions
                 GetValues(ri, val1, val2, val3, val4)
                 modPublic.SelectComboItemIfFound(cmbDL1, val1, True)
                 modPublic.SelectComboItemIfFound(cmbLordOf, val2, True)
@@ -431,11 +431,11 @@ Partial Public Class frmPP
                 modPublic.SelectComboItemIfFound(cmbNavamsa, val4, True)
 
             ' Panchang rows reuse cmbPlanet for the item and cmbLagna for its value.
-            Case enumPPTables.PanchangaPredictions 'panchang
+            Case enumPPTables.PanchangPredictions 'panchang
                 GetValues(ri, val1, val2)
                 modPublic.SelectComboItemIfFound(cmbPlanet, val1, True)
                 modPublic.SelectComboItemIfFound(cmbLagna, val2, True)
-            Case enumPPTables.YoginiPredictions, enumPPTables.CharadashaPredictions
+            Case enumPPTables.YoginiDasaPredictions, enumPPTables.LKDasaPredictions
                 GetValues(ri, val1, val2, val3)
                 modPublic.SelectComboItemIfFound(cmbDL1, val1, True)
                 modPublic.SelectComboItemIfFound(cmbDL2, val2, True)

@@ -370,7 +370,7 @@ Partial Public Class frmPP
     End Sub
 
     Private Sub optLagneshPred_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optLagneshPred.Click
-        OpenTable(enumPPTables.HouseLordPredictions)
+        OpenTable(enumPPTables.LagneshaPredictions)
     End Sub
 
     Private Sub optNavamsaPred_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optNavamsaPred.Click

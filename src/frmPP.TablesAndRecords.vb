@@ -67,7 +67,7 @@ Partial Public Class frmPP
                 lblRasi.Left = cmbHouse.Left + cmbHouse.Width + 10
                 cmbRasi.Left = lblRasi.Left
 
-            Case enumPPTables.planetPredictions
+            Case enumPPTables.PlanetPredictions
                 lblPlanet.Visible = True
                 cmbPlanet.Visible = True
                 lblHouse.Visible = True
@@ -154,7 +154,7 @@ Partial Public Class frmPP
                 cmbRasi.Left = lblRasi.Left
 
 
-            Case enumPPTables.DL2Predictions
+            Case enumPPTables.VimDasaPredictions
                 lblLordOf.Text = "in House :"
                 lblNavamsa.Text = "in House :"
 
@@ -192,7 +192,7 @@ Partial Public Class frmPP
                 cmbNavamsa.Top = cmbDL1.Top
 
 
-            Case enumPPTables.PerInterpretation
+            Case enumPPTables.PanchangPredictions
                 lblPI.Visible = True
                 lblPIV.Visible = True
                 cmbPlanet.Visible = True
@@ -210,7 +210,7 @@ Partial Public Class frmPP
                 cmbPlanet.Top = cmbLagna.Top
                 cmbLagna.Top = cmbPlanet.Top
 
-            Case enumPPTables.YoginiPlanets, enumPPTables.LKPlanets
+            Case enumPPTables.YoginiDasaPredictions, enumPPTables.LKDasaPredictions
 
                 lblDL1.Visible = True
                 lblDL2.Visible = True
@@ -256,7 +256,7 @@ Partial Public Class frmPP
                 dg1.Columns(2).Width = widthM
                 dg1.Columns(3).Width = CInt(dg1.Width * 0.7)
 
-            Case enumPPTables.planetPredictions
+            Case enumPPTables.PlanetPredictions
                 dg1.Columns(1).Width = widthL
                 dg1.Columns(2).Width = widthS
                 dg1.Columns(3).Width = widthM
@@ -282,18 +282,18 @@ Partial Public Class frmPP
                 dg1.Columns(3).Width = widthS
                 dg1.Columns(4).Width = widthM
                 dg1.Columns(5).Width = CInt(dg1.Width * 0.4)
-            Case enumPPTables.DL2Predictions
+            Case enumPPTables.VimDasaPredictions
                 dg1.Columns(1).Width = widthL
                 dg1.Columns(2).Width = widthS
                 dg1.Columns(3).Width = widthL
                 dg1.Columns(4).Width = widthS
 
-            Case enumPPTables.PerInterpretation
+            Case enumPPTables.PanchangPredictions
                 dg1.Columns(1).Width = widthL
                 dg1.Columns(2).Width = widthL
                 dg1.Columns(3).Width = CInt(dg1.Width * 0.65)
 
-            Case enumPPTables.YoginiPlanets, enumPPTables.LKPlanets
+            Case enumPPTables.YoginiDasaPredictions, enumPPTables.LKDasaPredictions
                 dg1.Columns(1).Width = widthL
                 dg1.Columns(2).Width = widthL
                 dg1.Columns(3).Width = widthL
@@ -338,7 +338,7 @@ Partial Public Class frmPP
                 CopyArrayToCombo(rasis, cmbRasi, 0, 12, -1)
                 SelectedTBName = "AllinOne"
 
-            Case enumPPTables.planetPredictions
+            Case enumPPTables.PlanetPredictions
                 optPlanetPred.BackColor = pnlTableControls.BackColor
                 ' The planet list starts at index 2 here, while the Lagnesha branch stops at index
                 ' 8.
@@ -372,22 +372,22 @@ Partial Public Class frmPP
 
             Case enumPPTables.DasaSystem
 
-            Case enumPPTables.DL2Predictions
+            Case enumPPTables.VimDasaPredictions
                 optVimDasaPred.BackColor = pnlTableControls.BackColor
                 CopyVimDasaToCombo()
                 SelectedTBName = "AllinOne"
 
-            Case enumPPTables.YoginiPlanets
+            Case enumPPTables.YoginiDasaPredictions
                 optYoginiDasaPred.BackColor = pnlTableControls.BackColor
                 CopyYoginiPlanetsToCombo()
                 SelectedTBName = "AllinOne"
 
-            Case enumPPTables.LKPlanets
+            Case enumPPTables.LKDasaPredictions
                 optLKDasaPred.BackColor = pnlTableControls.BackColor
                 CopyLKDasaPlanetsToCombo()
                 SelectedTBName = "AllinOne"
 
-            Case enumPPTables.PerInterpretation
+            Case enumPPTables.PanchangPredictions
                 optPanchang.BackColor = pnlTableControls.BackColor
                 CopyPanchangParametersToCombo()
                 SelectedTBName = "AllinOne"
@@ -408,12 +408,12 @@ Partial Public Class frmPP
     Private Sub AddClientDataForAllTables(ByVal fullpath As String)
         Dim i As Integer
         ' Runs only in client show mode. Each table in the enum range HousePredictions to
-        ' PerInterpretation is read from ppdata.ini in the given folder, and records missing from
+        ' PanchangPredictions is read from ppdata.ini in the given folder, and records missing from
         ' the database are added.
         If clientShowMode Then
             ReDim tbCLData(1)
             clINIFN = fullpath & "\ppdata.ini"
-            For i = enumPPTables.HousePredictions To enumPPTables.PerInterpretation
+            For i = enumPPTables.HousePredictions To enumPPTables.PanchangPredictions
                 ' This overwrites the array from the ReDim on every pass.
                 tbCLData = GetClientDataForTable(i, clINIFN)
                 AddMissingClientRecordsInDB(CType(i, enumPPTables), tbCLData)
@@ -499,7 +499,7 @@ Partial Public Class frmPP
             End If
 
             ' The DL combos reuse cp, cl and cn, so these checks must stay after the planet, lagna
-            ' and navamsa ones to override them. In DL2Predictions cmbDL3 is hidden, so cn still
+            ' and navamsa ones to override them. In VimDasaPredictions cmbDL3 is hidden, so cn still
             ' comes from cmbNavamsa and cloh from cmbLordOf.
             If cmbDL1.Visible Then
                 If cmbDL1.SelectedIndex > -1 Then cp = CInt(cmbDL1.SelectedItem.itemdata)
@@ -599,7 +599,7 @@ Partial Public Class frmPP
                     bOK = False
                     objFocus = cmbHouse
                 End If
-            Case enumPPTables.planetPredictions
+            Case enumPPTables.PlanetPredictions
                 If cp = 0 Then
                     bOK = False
                     objFocus = cmbPlanet
@@ -621,12 +621,12 @@ Partial Public Class frmPP
                 End If
             ' For the dasa types the first key comes from cmbDL1, which GetCurrentValues stores in
             ' cp.
-            Case enumPPTables.DL2Predictions, enumPPTables.YoginiPlanets, enumPPTables.LKPlanets
+            Case enumPPTables.VimDasaPredictions, enumPPTables.YoginiDasaPredictions, enumPPTables.LKDasaPredictions
                 If cp = 0 Then
                     bOK = False
                     objFocus = cmbDL1
                 End If
-            Case enumPPTables.PerInterpretation
+            Case enumPPTables.PanchangPredictions
                 If cp = 0 Then
                     bOK = False
                     objFocus = cmbPlanet

@@ -3,23 +3,22 @@ Module modPublic
     Public TableNames(10) As String
 
     ''' <summary>
-    ''' Prediction tables of AllinOne; the value is the tableID stored there. Names on one value are
-    ''' the several names the forms use for the same table.
+    ''' Prediction tables of AllinOne; the value is the tableID stored there.
     ''' </summary>
     Public Enum enumPPTables
-        None = 0 : tbBlank = 0
-        House = 1 : HousePredictions = 1 : CurrentRasi = 1 : tbRasi = 1
-        Planet = 2 : PlanetPredictions = 2 : PlanetHousePredictions = 2 : PlanetSignSaturn = 2 : Planets = 2 : tbRasiPlanet = 2
-        Lagna = 3 : LagnaPredictions = 3 : SignSpecificPlanet = 3 : tbRasiLagna = 3
-        Lagnesh = 4 : LagneshaPredictions = 4 : HouseLordPredictions = 4 : LordOfTheHouse = 4 : tbPlanetHouse = 4
-        Navamsa = 5 : NavamsaPredictions = 5 : tbPlanet = 5
-        Aspect = 6 : AspectsNAssociations = 6
-        VimDasa = 7 : VimDasaPredictions = 7 : DL2Predictions = 7 : DashaLagnaPredictions = 7 : BadDays = 7
+        None = 0
+        HousePredictions = 1
+        PlanetPredictions = 2
+        LagnaPredictions = 3
+        LagneshaPredictions = 4
+        NavamsaPredictions = 5
+        AspectsNAssociations = 6
+        VimDasaPredictions = 7
         DasaSystem = 8
         daysTable = 9
-        YoginiDasa = 10 : YoginiDasaPredictions = 10 : YoginiPlanets = 10 : YoginiPredictions = 10
-        LKDasa = 11 : LKDasaPredictions = 11 : LKPlanets = 11 : CharadashaPredictions = 11
-        PanchangMuhurta = 12 : PanchangPredictions = 12 : PanchangaPredictions = 12 : PerInterpretation = 12 : Wednesday = 12 : CheshtaPHL = 12
+        YoginiDasaPredictions = 10
+        LKDasaPredictions = 11
+        PanchangPredictions = 12
     End Enum
 
     ''' <summary>
