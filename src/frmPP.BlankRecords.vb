@@ -14,7 +14,7 @@ Partial Public Class frmPP
         End If
 
         Dim strQuery As String
-        Dim h_counterx, readingx As Integer
+        Dim h_counterx, tbID As Integer
 
         Dim totaliterations As Integer
         Dim xr As Integer
@@ -24,7 +24,7 @@ Partial Public Class frmPP
 
         '************************************* PLANET NAMES  ******************************************** 
 
-        readingx = 1
+        tbID = enumPPTables.HousePredictions
         ' TableID 1 gets 12 rows, one per house 1 to 12, each with rasi 0. liststuff_NR reads
         ' these house and rasi pairs back.
         For x = 1 To 12 'all languages sublines for planets
@@ -36,14 +36,14 @@ Partial Public Class frmPP
 
         '************************************* PLANETS ***************************************
 
-        readingx = 2
+        tbID = enumPPTables.PlanetPredictions
         h_counterx = 2
         totaliterations = 10
         ' This gives 9 rows, for planets 2 to 10.
         While h_counterx <= totaliterations
             xr = 0
             x = 0
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & readingx & ", " & h_counterx & ", 0, 0, 0, " & x & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & tbID & ", " & h_counterx & ", 0, 0, 0, " & x & ", " & xr & ", 0)"
             objDT.ExecuteCommand(strQuery)
             h_counterx = h_counterx + 1
         End While
@@ -51,13 +51,13 @@ Partial Public Class frmPP
 
         '*************************************** NAVAMSA  ******************************************
 
-        readingx = 3
+        tbID = enumPPTables.LagnaPredictions
         ' The 1 to 12 value is written to the lagna column.
         For h_counterx = 1 To 12
             totaliterations = 0
             x = 0
             xr = 0
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", " & h_counterx & ", 0, 0, " & x & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", " & h_counterx & ", 0, 0, " & x & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -65,7 +65,7 @@ Partial Public Class frmPP
 
         '**************************************  LAGNA  ********************************************
 
-        readingx = 4
+        tbID = enumPPTables.LagneshaPredictions
 
 
         ' This writes 2 x 13 = 26 rows: lordofhouse 1 and 2, each with house 0 to 12, including 0.
@@ -75,7 +75,7 @@ Partial Public Class frmPP
 
                 totaliterations = 0
                 xr = 0
-                strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", 0, " & x & ", 0, " & h_counterx & ", " & xr & ", 0)"
+                strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", 0, " & x & ", 0, " & h_counterx & ", " & xr & ", 0)"
                 objDT.ExecuteCommand(strQuery)
                 h_counterx = h_counterx + 1
             End While
@@ -84,7 +84,7 @@ Partial Public Class frmPP
 
         '**************************************  LORD OF HOUSE  ******************************************** 
 
-        readingx = 5
+        tbID = enumPPTables.NavamsaPredictions
 
         ' The 1 to 12 value is written to the navamsa column.
         For x = 1 To 12
@@ -92,7 +92,7 @@ Partial Public Class frmPP
             totaliterations = 0
             xr = 0
             xr = 0
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", 0, 0, " & x & ", " & h_counterx & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,lordofhouse,navamsa,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", 0, 0, " & x & ", " & h_counterx & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -100,7 +100,7 @@ Partial Public Class frmPP
 
         '************************************* ASHTAKAVARGA *******************************************
 
-        readingx = 7
+        tbID = enumPPTables.VimDasaPredictions
 
         For totaliterations = 2 To 10
 
@@ -113,7 +113,7 @@ Partial Public Class frmPP
             xr = 0
             ' The column order here differs from the sections above: h_counterx fills navamsa, and
             ' xr fills both house and rasi. This gives 9 rows for planets 2 to 10.
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", 0, " & h_counterx & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", 0, " & h_counterx & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -121,7 +121,7 @@ Partial Public Class frmPP
 
         '************************************* YOGINI *******************************************
 
-        readingx = 10
+        tbID = enumPPTables.YoginiDasaPredictions
 
         ' The loops start at 1, so element 0 of each ItemNData array is never inserted. If the
         ' array is Nothing, UBound raises an error, which is swallowed, and no rows are added.
@@ -130,14 +130,14 @@ Partial Public Class frmPP
             h_counterx = 1
             xr = 0
             xr = 0
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", 0, " & h_counterx & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", 0, " & h_counterx & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
 
         '************************************* LKPL *******************************************
 
-        readingx = 11
+        tbID = enumPPTables.LKDasaPredictions
 
         For totaliterations = 1 To UBound(lkplnames)
             xr = 0
@@ -145,7 +145,7 @@ Partial Public Class frmPP
             xr = 0
             xr = 0
             ' Val turns itemData into a number, and non-numeric text becomes 0.
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & Val(lkplnames(totaliterations).itemData) & ", 0, " & h_counterx & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & Val(lkplnames(totaliterations).itemData) & ", 0, " & h_counterx & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -153,7 +153,7 @@ Partial Public Class frmPP
 
         '************************************* RASI & TITHI ******************************************* 
 
-        readingx = 12
+        tbID = enumPPTables.PanchangPredictions
 
 
         xr = 0
@@ -165,7 +165,7 @@ Partial Public Class frmPP
         ' holds each item's value. Only rasis use itemData; the other lists store the loop index.
         For x = 1 To UBound(rasis)
 
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", " & Val(rasis(x).itemData) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", " & Val(rasis(x).itemData) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -174,7 +174,7 @@ Partial Public Class frmPP
         For x = 1 To UBound(tithis)
 
 
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -185,7 +185,7 @@ Partial Public Class frmPP
 
 
 
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -196,7 +196,7 @@ Partial Public Class frmPP
         totaliterations = 4
         For x = 1 To UBound(yogas)
 
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -208,7 +208,7 @@ Partial Public Class frmPP
 
         For x = 1 To UBound(karans)
 
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next
@@ -217,7 +217,7 @@ Partial Public Class frmPP
 
         For x = 1 To UBound(weekdays)
 
-            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & readingx & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
+            strQuery = "INSERT INTO AllInOne([tableID],planet,lagna,navamsa,lordofhouse,house,rasi,forLanguage) VALUES(" & tbID & ", " & totaliterations & ", " & Val(x) & ", " & xr & ", 0, " & xr & ", " & xr & ", 0)"
 
             objDT.ExecuteCommand(strQuery)
         Next

@@ -264,7 +264,7 @@ Partial Public Class frmPP
 
     ''' <summary>
     ''' Picks the chart image matching the current table: Navamsa shows navam, Panchang shows
-    ''' spasht, table value 7 shows vim, and anything else shows lagna. Nothing changes until a
+    ''' spasht, Vim. Dasa shows vim, and anything else shows lagna. Nothing changes until a
     ''' client is selected and an image is already shown.
     ''' </summary>
     Private Sub ShowRelatedTableOrChart()
@@ -277,7 +277,7 @@ Partial Public Class frmPP
         Select Case Me.CurrTbName
             Case enumPPTables.NavamsaPredictions : cltable = "navam"
             Case enumPPTables.PanchangPredictions : cltable = "spasht"
-            Case CType(7, enumPPTables) : cltable = "vim"
+            Case enumPPTables.VimDasaPredictions : cltable = "vim"
             Case Else : cltable = "lagna"
         End Select
         ' Tag holds the base file name that InstantDisplay set for the shown image.

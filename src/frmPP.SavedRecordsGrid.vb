@@ -78,34 +78,33 @@ Partial Public Class frmPP
         sql = "SELECT "
 
         Select Case tbName
-            Case 1
+            Case enumPPTables.HousePredictions
                 ' Every column list starts with id and ends with definition, forLanguage. Later
                 ' code hides column 0 and the last column, and treats Length - 2 as the prediction
                 ' text.
                 cols = "id,house,rasi,definition,forLanguage"
-            Case 2
+            Case enumPPTables.PlanetPredictions
                 cols = "id,planet,house,rasi,definition,forLanguage"
-            Case 3
+            Case enumPPTables.LagnaPredictions
                 cols = "id,lagna,planet,house,rasi,definition,forLanguage"
-            Case 4
+            Case enumPPTables.LagneshaPredictions
                 cols = "id,lordofhouse,planet,house,rasi,definition,forLanguage"
-            Case 5
+            Case enumPPTables.NavamsaPredictions
                 cols = "id,navamsa,planet,house,rasi,definition,forLanguage"
-            Case 7
+            Case enumPPTables.VimDasaPredictions
                 cols = "id,planet,lordofhouse,lagna,navamsa,definition,forLanguage"
-            Case 12
+            Case enumPPTables.PanchangPredictions
                 cols = "id,planet,lagna,definition,forLanguage"
-            Case 10
+            Case enumPPTables.YoginiDasaPredictions
                 cols = "id,planet,lagna,navamsa,definition,forLanguage"
-            Case 11
+            Case enumPPTables.LKDasaPredictions
                 cols = "id,planet,lagna,navamsa,definition,forLanguage"
         End Select
 
         ColumnHeaders = cols.Split(CType(",", Char))
 
         sql &= (" " & cols)
-        ' The enum's numeric value is what the tableID column stores, and it matches the Case
-        ' numbers above.
+        ' The enum's numeric value is what the tableID column stores.
         sql &= (" FROM [AllInOne] WHERE [tableID]= " & CInt(tbName))
         ' Columns are sorted by position. Position 1 is id, so sorting starts with the first chart
         ' factor.
@@ -209,11 +208,11 @@ Partial Public Class frmPP
                 Next
 
                 Select Case tbName
-                    Case 1 'house
+                    Case enumPPTables.HousePredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(2).Value = rasis(CInt(.Rows(n).Cells(2).Value))
                         Next
-                    Case 2 'planethouse 
+                    Case enumPPTables.PlanetPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(1).Value = plnames(CInt(.Rows(n).Cells(1).Value))
                             ' The cell holds a string, so "0" compares equal to 0 here, and a
@@ -221,34 +220,34 @@ Partial Public Class frmPP
                             If .Rows(n).Cells(2).Value = 0 Then .Rows(n).Cells(2).Value = "Any"
                             .Rows(n).Cells(3).Value = rasis(CInt(.Rows(n).Cells(3).Value))
                         Next
-                    Case 3 'planet house lagna
+                    Case enumPPTables.LagnaPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(1).Value = rasis(CInt(.Rows(n).Cells(1).Value))
                             .Rows(n).Cells(2).Value = plnames(CInt(.Rows(n).Cells(2).Value))
                             If .Rows(n).Cells(3).Value = 0 Then .Rows(n).Cells(3).Value = "Any"
                             .Rows(n).Cells(4).Value = rasis(CInt(.Rows(n).Cells(4).Value))
                         Next
-                    Case 4
+                    Case enumPPTables.LagneshaPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(2).Value = plnames(CInt(.Rows(n).Cells(2).Value))
                             If .Rows(n).Cells(3).Value = 0 Then .Rows(n).Cells(3).Value = "Any"
                             .Rows(n).Cells(4).Value = rasis(CInt(.Rows(n).Cells(4).Value))
                         Next
-                    Case 5
+                    Case enumPPTables.NavamsaPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(1).Value = rasis(CInt(.Rows(n).Cells(1).Value))
                             .Rows(n).Cells(2).Value = plnames(CInt(.Rows(n).Cells(2).Value))
                             If .Rows(n).Cells(3).Value = 0 Then .Rows(n).Cells(3).Value = "Any"
                             .Rows(n).Cells(4).Value = rasis(CInt(.Rows(n).Cells(4).Value))
                         Next
-                    Case 7
+                    Case enumPPTables.VimDasaPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(1).Value = plnames(CInt(.Rows(n).Cells(1).Value))
                             If .Rows(n).Cells(2).Value = 0 Then .Rows(n).Cells(2).Value = "Any"
                             .Rows(n).Cells(3).Value = plnames(CInt(.Rows(n).Cells(3).Value))
                             If .Rows(n).Cells(4).Value = 0 Then .Rows(n).Cells(4).Value = "Any"
                         Next
-                    Case 12
+                    Case enumPPTables.PanchangPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(1).Value = panchangparams(CInt(.Rows(n).Cells(1).Value))
                             ' This matches the translated name set on the previous line, so the
@@ -270,13 +269,13 @@ Partial Public Class frmPP
                             End Select
                         Next
 
-                    Case 10
+                    Case enumPPTables.YoginiDasaPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(1).Value = yoginiNames(CInt(.Rows(n).Cells(1).Value))
                             .Rows(n).Cells(2).Value = yoginiNames(CInt(.Rows(n).Cells(2).Value))
                             .Rows(n).Cells(3).Value = .Rows(n).Cells(3).Value
                         Next
-                    Case 11
+                    Case enumPPTables.LKDasaPredictions
                         For n = 0 To .Rows.Count - 1
                             .Rows(n).Cells(1).Value = plnames(CInt(.Rows(n).Cells(1).Value))
                             .Rows(n).Cells(2).Value = plnames(CInt(.Rows(n).Cells(2).Value))
@@ -295,40 +294,40 @@ Partial Public Class frmPP
             Next
 
             Select Case tbName
-                Case 1
+                Case enumPPTables.HousePredictions
                     .Columns(1).HeaderCell.Value = "House"
                     .Columns(2).HeaderCell.Value = "Rasi"
-                Case 2 'PH table  
+                Case enumPPTables.PlanetPredictions
                     .Columns(1).HeaderCell.Value = "Planet"
                     .Columns(2).HeaderCell.Value = "In House"
                     .Columns(3).HeaderCell.Value = "In Rasi"
-                Case 3
+                Case enumPPTables.LagnaPredictions
                     .Columns(1).HeaderCell.Value = "Lagna"
                     .Columns(2).HeaderCell.Value = "Planet"
                     .Columns(3).HeaderCell.Value = "In House"
                     .Columns(4).HeaderCell.Value = "In Rasi"
-                Case 4
+                Case enumPPTables.LagneshaPredictions
                     .Columns(1).HeaderCell.Value = "Lord of House"
                     .Columns(2).HeaderCell.Value = "Planet"
                     .Columns(3).HeaderCell.Value = "In House"
                     .Columns(4).HeaderCell.Value = "In Rasi"
-                Case 5
+                Case enumPPTables.NavamsaPredictions
                     .Columns(1).HeaderCell.Value = "Navamsa"
                     .Columns(2).HeaderCell.Value = "Planet"
                     .Columns(3).HeaderCell.Value = "In House"
                     .Columns(4).HeaderCell.Value = "In Rasi"
-                Case 7
+                Case enumPPTables.VimDasaPredictions
                     .Columns(1).HeaderCell.Value = "Maha Dasa of"
                     .Columns(2).HeaderCell.Value = "in House"
                     .Columns(3).HeaderCell.Value = "Antar Dasa of"
                     .Columns(4).HeaderCell.Value = "in House"
 
-                Case 10, 11
+                Case enumPPTables.YoginiDasaPredictions, enumPPTables.LKDasaPredictions
                     .Columns(1).HeaderCell.Value = "Maha Dasa of"
                     .Columns(2).HeaderCell.Value = "Antar Dasa of"
                     .Columns(3).HeaderCell.Value = "Cycle #"
 
-                Case 12
+                Case enumPPTables.PanchangPredictions
                     .Columns(1).HeaderCell.Value = "Panchang Item"
                     .Columns(2).HeaderCell.Value = "Item Value"
             End Select
