@@ -250,13 +250,11 @@ Public Class DataTierAccess
         Dim cat As New ADOX.Catalog()
         Dim newCreatedDB As Boolean = False
 
-        Dim pathAndDBName As String = dbPathAndName
-
         On Error GoTo mErr
 
-        cat.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & pathAndDBName)
+        cat.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbPathAndName)
 
-        MsgBox("The database got created (" & pathAndDBName & ").")
+        MsgBox("The database got created (" & dbPathAndName & ").")
         newCreatedDB = True
         cat = Nothing
         Create_New_2020_Databases = newCreatedDB
@@ -265,7 +263,7 @@ mErr:
         ' On this error the file at the path is deleted and Resume retries Create, so an existing
         ' file is replaced.
         If Err.Number = -2147217897 Then
-            Kill(pathAndDBName)
+            Kill(dbPathAndName)
             Resume
         End If
 

@@ -37,9 +37,7 @@ Public Class frmMDI
     End Sub
 
     Private Sub frmMDI_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim ts As String
         Dim ppName As String
-        Dim i As Integer
 
         ' With a debugger attached, a fixed folder and file replace the command line. The length
         ' is 3, so no show mode is applied.
@@ -50,11 +48,6 @@ Public Class frmMDI
         Else
             args = Environment.GetCommandLineArgs()
         End If
-
-        ts = "length = " & args.Length & vbCr & vbLf
-        For i = 0 To args.Length - 1
-            ts = ts & vbCr & vbLf & i & " = " & args(i)
-        Next
 
         ' A folder and a file name are required. End stops the process at once, so FormClosing is
         ' never raised.
@@ -114,15 +107,15 @@ Public Class frmMDI
         ' Every MDI child is cast to frmPP by the loop variable.
         For Each ch As frmPP In Me.MdiChildren
             If TypeOf ch Is frmPP Then
-                If StrComp(CType(ch, frmPP).CurrDBFilePath, ppPath, vbTextCompare) = 0 Then
-                    If StrComp(CType(ch, frmPP).CurrDBFileName, ppName, vbTextCompare) = 0 Then
-                        Return CType(ch, frmPP)
+                If StrComp(ch.CurrDBFilePath, ppPath, vbTextCompare) = 0 Then
+                    If StrComp(ch.CurrDBFileName, ppName, vbTextCompare) = 0 Then
+                        Return ch
                     Else
                         ' An untitled form has an empty file name, so it is matched by its caption
                         ' instead.
-                        If CType(ch, frmPP).CurrDBFileName = "" Then
-                            If StrComp(CType(ch, frmPP).Text(), ppName, vbTextCompare) = 0 Then
-                                Return CType(ch, frmPP)
+                        If ch.CurrDBFileName = "" Then
+                            If StrComp(ch.Text(), ppName, vbTextCompare) = 0 Then
+                                Return ch
                             End If
                         End If
                     End If
@@ -351,7 +344,7 @@ Public Class frmMDI
         ppForm.AddEventHandlers()
     End Sub
     Private Sub OpenExistingPPForm(ByVal ppfilepath As String, ByVal ppfilename As String, ByVal addhandlers As Boolean)
-        Dim ppForm As New frmPP
+        Dim ppForm As frmPP
 
         ppForm = GetOpenedFrmPP(ppfilepath, ppfilename)
         If ppForm Is Nothing Then
@@ -618,8 +611,8 @@ zzOpenFile:
     End Sub
 
     Private Sub tsPPForms_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles tsPPForms.ItemClicked
-        Dim TSB As New ToolStripButton()
-        Dim mdiPP As New frmPP
+        Dim TSB As ToolStripButton
+        Dim mdiPP As frmPP
 
         ' TryCast yields Nothing for anything other than a button.
         TSB = TryCast(e.ClickedItem, ToolStripButton)
@@ -633,14 +626,12 @@ zzOpenFile:
     Private Function GetLastUntitledCaption() As Integer
         Dim i As Integer
         Dim maxi As Integer = 0
-        Dim lmc As frmPP
         For Each ch As frmPP In Me.MdiChildren
             If TypeOf ch Is frmPP Then
-                lmc = CType(ch, frmPP)
-                If InStr(lmc.Text, "Untitled") > 0 Then
-                    If InStr(lmc.Text, " - ") > 0 Then
+                If InStr(ch.Text, "Untitled") > 0 Then
+                    If InStr(ch.Text, " - ") > 0 Then
                         ' The text after the first hyphen is converted to Integer implicitly.
-                        i = Trim(Split(lmc.Text, "-")(1))
+                        i = Trim(Split(ch.Text, "-")(1))
                         If i > maxi Then maxi = i
                     End If
                 End If
@@ -651,7 +642,7 @@ zzOpenFile:
 
 
     Private Sub mnuFileSave_Click(sender As Object, e As EventArgs) Handles mnuFileSave.Click
-        Dim ppForm As New frmPP
+        Dim ppForm As frmPP
 
 
         ' Acts on the form behind the current button, and saves only while its cmdSave is enabled.
@@ -673,7 +664,7 @@ zzOpenFile:
     End Sub
 
     Private Sub mnuFileSaveAs_Click(sender As Object, e As EventArgs) Handles mnuFileSaveAs.Click
-        Dim ppForm As New frmPP
+        Dim ppForm As frmPP
 
         ppForm = GetOpenedFrmPP(currTSB.Tag, currTSB.ToolTipText)
         If ppForm IsNot Nothing Then

@@ -186,7 +186,7 @@ Partial Public Class frmPP
     Private Sub ShowOnlyClientRecords()
         Dim dgv As DataGridViewBand
         Dim cnt As Integer
-        Dim row1 As Integer, row2 As Integer, col1 As Integer, col2 As Integer
+        Dim row2 As Integer, col2 As Integer
         Dim dgvCount As Integer
         If Not hiddenBands Is Nothing Then
             If hiddenBands.Length > 1 Then
@@ -226,7 +226,7 @@ Partial Public Class frmPP
     Private Sub ShowAllAndHighlightClientRecords()
         Dim dgv As DataGridViewBand
         Dim cnt As Integer
-        Dim row1 As Integer, row2 As Integer, col1 As Integer, col2 As Integer
+        Dim row2 As Integer, col2 As Integer
         Dim dgvCount As Integer
         If Not hiddenBands Is Nothing Then
             If hiddenBands.Length > 1 Then
@@ -366,7 +366,6 @@ Partial Public Class frmPP
     Private Sub InstantDisplay(Optional ByVal atI As Integer = -1)
         Dim cltable As String
         Dim ext As String
-        Dim ndx As Integer
         Dim clFN As String
         ext = ".jpg"
         If atI = -1 Then

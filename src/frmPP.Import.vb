@@ -122,7 +122,6 @@ Partial Public Class frmPP
             End If
             dt = objDTthis.GetDataTable(TempQuery, False)
         End If
-        Dim dgImportThis As DataGridView = dgImport
         If Not dt Is Nothing Then
             Dim sep As String = " , "
             Dim displayStr(4) As String
@@ -169,12 +168,11 @@ Partial Public Class frmPP
 
                 ' Each database row takes two grid rows: a header with the source and details,
                 ' then the definition text.
-                dgImportThis.Rows.Add(displayStr(0) & " • " & displayStr(1))
-                dgImportThis.Rows.Add(displayStr(2))
+                dgImport.Rows.Add(displayStr(0) & " • " & displayStr(1))
+                dgImport.Rows.Add(displayStr(2))
 
             Next i
         End If
-        dgImportThis = Nothing
         dt = Nothing
         Exit Sub
     End Sub
@@ -259,7 +257,6 @@ Partial Public Class frmPP
             End If
             dt = objDTthis.GetDataTable(TempQuery, False)
         End If
-        Dim dgImportThis As DataGridView = dgImport
         If Not dt Is Nothing Then
             Dim sep As String = " , "
             Dim displayStr(4) As String
@@ -297,12 +294,11 @@ Partial Public Class frmPP
                 displayStr(2) = Trim(dt.Rows(i).Item("definition").ToString() & vbNullString)
                 displayStr(3) = "Import"
 
-                dgImportThis.Rows.Add(displayStr(0) & " • " & displayStr(1))
-                dgImportThis.Rows.Add(displayStr(2))
+                dgImport.Rows.Add(displayStr(0) & " • " & displayStr(1))
+                dgImport.Rows.Add(displayStr(2))
 
             Next i
         End If
-        dgImportThis = Nothing
         dt = Nothing
         Exit Sub
     End Sub

@@ -22,7 +22,7 @@ Partial Public Class frmPP
             cols = ""
             cols = "Prediction"
             ' The header list has a single name, so the split gives one column.
-            ColumnHeaders = cols.Split(CType(",", Char))
+            ColumnHeaders = cols.Split(","c)
             For n = 0 To ColumnHeaders.Length - 1
                 .Columns.Add(ColumnHeaders(n), ColumnHeaders(n))
             Next
@@ -101,7 +101,7 @@ Partial Public Class frmPP
                 cols = "id,planet,lagna,navamsa,definition,forLanguage"
         End Select
 
-        ColumnHeaders = cols.Split(CType(",", Char))
+        ColumnHeaders = cols.Split(","c)
 
         sql &= (" " & cols)
         ' The enum's numeric value is what the tableID column stores.

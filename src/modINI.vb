@@ -7,15 +7,10 @@ Module modINI
     ''' </summary>
     Public Function GetValueFromINI(ByVal appName As String, ByVal keyName As String, ByVal IniPathNFileName As String) As String
         Dim lpReturnedString As StringBuilder
-        Dim q As String
-        Dim i As Integer
-        Dim localValue As String
-        q = IniPathNFileName
         lpReturnedString = New StringBuilder(300)
         Dim lpDefault As String
         lpDefault = ""
-        i = GetPrivateProfileString(appName, keyName, lpDefault, lpReturnedString, lpReturnedString.Capacity, q)
-        localValue = lpReturnedString.ToString
-        Return localValue
+        GetPrivateProfileString(appName, keyName, lpDefault, lpReturnedString, lpReturnedString.Capacity, IniPathNFileName)
+        Return lpReturnedString.ToString
     End Function
 End Module

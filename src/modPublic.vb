@@ -29,9 +29,8 @@ Module modPublic
         Dim success As Boolean = False
         Dim cat As New ADOX.Catalog
 
-        Dim str As String = dbPathAndName
         On Error GoTo L1
-        cat.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & str)
+        cat.Create("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbPathAndName)
         success = True
         cat = Nothing
 L0:
@@ -42,7 +41,7 @@ L1:
         ' For this error, and only when DeleteIfFound is set, the existing file is deleted and
         ' Resume runs the Create line again.
         If Err.Number = -2147217897 And DeleteIfFound Then
-            Kill(str)
+            Kill(dbPathAndName)
             Resume
         End If
         MsgBox("" & Err.Number & " : " & Err.Description)
