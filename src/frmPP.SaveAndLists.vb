@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports ADOX.DataTypeEnum
 
 Partial Public Class frmPP
     Inherits System.Windows.Forms.Form
