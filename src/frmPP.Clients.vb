@@ -400,7 +400,6 @@ Partial Public Class frmPP
     ''' </summary>
     Private Sub PopulateClientsCombo()
         Dim clientDirectories() As String
-        Dim cltb As String
         Dim splts() As String
         Dim directoryName As String
         Dim clName As String
@@ -408,10 +407,9 @@ Partial Public Class frmPP
         cmbClients.Items.Add(New ItemNData("-", 0))
         clientDirectories = Directory.GetDirectories(CurrDBFilePath)
         For Each directoryName In clientDirectories
-            cltb = directoryName
-            splts = Split(cltb, Path.DirectorySeparatorChar)
+            splts = Split(directoryName, Path.DirectorySeparatorChar)
             clName = splts(UBound(splts))
-            cmbClients.Items.Add(New ItemNData(clName, cltb))
+            cmbClients.Items.Add(New ItemNData(clName, directoryName))
         Next
     End Sub
 

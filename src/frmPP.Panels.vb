@@ -241,7 +241,6 @@ Partial Public Class frmPP
         Dim FileName As String
         Dim Intro, RowVal As String
         Dim ColIndex As Integer = 0
-        Dim txt As TextBox = txtDefinition
 
         ' Import rows come in pairs. An odd row holds the text, and the even row above it holds
         ' its source intro. Double-clicking an even row does nothing.
@@ -258,24 +257,24 @@ Partial Public Class frmPP
                     RowVal = "From : " & FileName & vbCrLf & RowVal
                 End If
 
-                If (txt.Text = "") Then
-                    txt.Text = RowVal
+                If (txtDefinition.Text = "") Then
+                    txtDefinition.Text = RowVal
                 Else
                     ' The check uses the prefixed text, so the same text taken from a different
                     ' file is appended again.
-                    If txt.Text.Contains(RowVal) Then
+                    If txtDefinition.Text.Contains(RowVal) Then
                         MsgBox("Import already done")
                     Else
-                        txt.Text = txt.Text & vbCrLf & vbCrLf & RowVal
+                        txtDefinition.Text = txtDefinition.Text & vbCrLf & vbCrLf & RowVal
                     End If
                 End If
 
                 ' IndexOf finds the first occurrence. When the text was already imported, the
                 ' earlier copy is selected.
-                txt.SelectionStart = txt.Text.IndexOf(RowVal)
-                txt.ScrollToCaret()
-                txt.SelectionLength = Len(RowVal)
-                txt.Focus()
+                txtDefinition.SelectionStart = txtDefinition.Text.IndexOf(RowVal)
+                txtDefinition.ScrollToCaret()
+                txtDefinition.SelectionLength = Len(RowVal)
+                txtDefinition.Focus()
             End If
         End If
 
