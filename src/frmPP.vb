@@ -11,10 +11,6 @@ Partial Public Class frmPP
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Assigning any WithEvents field unhooks the Handles handlers from the previous object and
-    ''' hooks them to the new one.
-    ''' </summary>
     Friend WithEvents txtDefinition As System.Windows.Forms.TextBox
     Friend WithEvents pnlTables As System.Windows.Forms.Panel
     Friend WithEvents pnlBott As System.Windows.Forms.Panel
@@ -91,46 +87,24 @@ Partial Public Class frmPP
     Friend WithEvents cmdClientHelp As System.Windows.Forms.Button
 
     Private instantJPGs() As String = {"spasht", "lagna", "navam", "vim", "subs"}
-    ''' <summary>
-    ''' Both flags start True, unlike the other Boolean fields here, which start False.
-    ''' </summary>
     Private clientShowMode As Boolean = True
     Private showOnlyForClient As Boolean = True
     Private tbCLData() As String
-    ''' <summary>
-    ''' Both strings start as Nothing, not as empty strings.
-    ''' </summary>
     Private clINIFN, SelectedTBName As String
-    ''' <summary>
-    ''' Starts at the enum's zero value until assigned.
-    ''' </summary>
     Private CurrTbName As enumPPTables
     Private cri As Integer
     Private AvoidRecurse As Boolean
-    ''' <summary>
-    ''' Dim at class level declares Private fields. These arrays are Nothing until assigned, so
-    ''' indexing them before then throws a NullReferenceException.
-    ''' </summary>
     Dim rasis(), plnames(), housenames(), vimplnames(), yoginiNames(), lkplnames() As ItemNData
     Dim panchangparams(), tithis(), nakshatras(), yogas(), karans(), weekdays() As ItemNData
 
-    ''' <summary>
-    ''' Friend fields can be read and set from anywhere in this assembly, not only by this form.
-    ''' </summary>
     Friend showMode As enumPPTables
     Friend showParamsExtra As String
-    ''' <summary>
-    ''' All six start at 0.
-    ''' </summary>
     Private cp, cl, cloh, cn, ch, cr As Integer
     Friend CurrDBFilePath, CurrDBFileName As String
     Private objDT As DataTierAccess
     Private FormLoaded As Boolean
     Private RowTags() As String
     Private MultiSpacePrompt As Boolean
-    ''' <summary>
-    ''' Starts as Nothing, so there is no import table until one is assigned.
-    ''' </summary>
     Private dtImport As DataTable = Nothing
     Private useThreadingForImport As Boolean = False
     Private selfRowTo As Integer
@@ -140,10 +114,6 @@ Partial Public Class frmPP
     Private tmrSaveCount As Integer = 0
     Private StopInsertingMissingRecords As Boolean
 
-    ''' <summary>
-    ''' InitializeComponent must run first. Every WithEvents control field is Nothing until it is
-    ''' assigned there, and only then are its Handles clauses wired.
-    ''' </summary>
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -151,12 +121,7 @@ Partial Public Class frmPP
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Finally makes MyBase.Dispose run even if disposing the component container throws,
-        ' so the base form's resources are still released.
         Try
-            ' Child components are disposed only on an explicit Dispose call. When disposing is
-            ' False the call comes from the finalizer, where other managed objects must not be
-            ' touched. components stays Nothing until something assigns it, hence the check.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
